@@ -1,0 +1,37 @@
+Namespace My
+    
+    Partial Friend Class MyApplication
+
+        Private Sub MyApplication_Startup(sender As Object, e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+            If My.Computer.FileSystem.DirectoryExists(My.Application.Info.DirectoryPath & "\Savefiles") Then
+            Else
+                ' Exit Sub only leaves this handler; the main form still opens, with an empty
+                ' list.
+                MsgBox("'Savefile' folder missing", MsgBoxStyle.OkOnly, "error")
+                Exit Sub
+            End If
+
+            Dim i As Integer
+            Dim folder As String
+
+            Dim progressfile As String = System.Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\AppData\LocalLow\Rain\Teslagrad\1\SavedGame.asset"
+            Dim Directories() As String = IO.Directory.GetDirectories(My.Application.Info.DirectoryPath + "\Savefiles")
+            For Each folder In Directories
+                folder = folder.Remove(0, 4)
+                Form1.ListBox1.Items.Add(IO.Path.GetFileName(folder))
+            Next
+            For i = 0 To (Form1.ListBox1.Items.Count - 1)
+                ' Drops the first five characters of each folder name, so "01 - Start" shows as
+                ' "Start". A name shorter than five characters throws here.
+                Form1.ListBox1.Items(i) = Form1.ListBox1.Items(i).substring(5)
+            Next
+            ' Setting SelectedIndex to 0 on an empty list would throw.
+            If Form1.ListBox1.Items.Count > 0 Then
+                Form1.ListBox1.SelectedIndex = 0
+            End If
+        End Sub
+
+    End Class
+
+
+End Namespace
