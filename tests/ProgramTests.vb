@@ -99,12 +99,17 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub NgPlusFileFillsTheChosenSlot()
+    Public Sub NgPlusFileFillsTheChosenSlotAndReplacesASaveThere()
         Dim ngPlus = File.ReadAllText(Path.Combine(Savefiles, "SavedGame.asset"))
         RunProgram(
             Sub(form)
                 For slot = 1 To 6
                     Choose(form, slot)
+                    form.Button1.PerformClick()
+                    Assert.Equal(ngPlus, File.ReadAllText(SlotSave(slot)))
+                    Assert.Equal("NG+ file created", form.Label.Text)
+                    File.WriteAllText(SlotSave(slot), "older save")
+                    form.Label.Text = ""
                     form.Button1.PerformClick()
                     Assert.Equal(ngPlus, File.ReadAllText(SlotSave(slot)))
                     Assert.Equal("NG+ file created", form.Label.Text)
