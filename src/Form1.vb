@@ -38,12 +38,14 @@ Public Class Form1
             ' file is deleted first.
             My.Computer.FileSystem.DeleteFile(file)
             ' AllDialogs shows the shell copy dialogs. With DoNothing, cancelling them raises no
-            ' exception, and the status text below is still set.
+            ' exception, so the status text below is set only if the slot file is there.
             My.Computer.FileSystem.CopyFile(Application.StartupPath + "\Savefiles\SavedGame.asset", file, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
         Else
             My.Computer.FileSystem.CopyFile(Application.StartupPath + "\Savefiles\SavedGame.asset", file)
         End If
-        Label.Text = "NG+ file created"
+        If My.Computer.FileSystem.FileExists(file) = True Then
+            Label.Text = "NG+ file created"
+        End If
 
 
     End Sub
@@ -229,9 +231,9 @@ Public Class Form1
             For i = 0 To ListBox1.Items.Count - 1
 
                 ' This drops the five-character "NN - " prefix, so "03 - Trials" becomes "Trials".
-                ' The result must equal a name tested in Button3_Click_1. A folder name shorter
-                ' than five characters makes Substring throw.
-                ListBox1.Items(i) = ListBox1.Items(i).substring(5)
+                ' The result must equal a name tested in Button3_Click_1. A folder name of five
+                ' characters or fewer gives an empty entry.
+                ListBox1.Items(i) = Mid(ListBox1.Items(i), 6)
 
             Next
 

@@ -68,6 +68,13 @@ Public Class ProgramTests
                 Assert.Equal(0, form.ListBox1.SelectedIndex)
             End Sub)
         Assert.Empty(Boxes)
+        ' A folder name shorter than the prefix still lets the window open with every folder listed.
+        Directory.CreateDirectory(Path.Combine(Savefiles, "Old"))
+        Try
+            RunProgram(Sub(form) Assert.Equal(Directory.GetDirectories(Savefiles).Length, form.ListBox1.Items.Count))
+        Finally
+            Directory.Delete(Path.Combine(Savefiles, "Old"))
+        End Try
     End Sub
 
     <Fact>
@@ -159,20 +166,25 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub OnlyBossesListsTheFiveBossesThenEveryFolderAgain()
-        RunProgram(
-            Sub(form)
-                Dim everyCheckpoint = form.ListBox1.Items.Cast(Of String).ToList()
-                form.ListBox1.SelectedIndex = 3
-                form.CheckBox1.Checked = True
-                Assert.Equal({"Fernus", "Faradeus", "Oleg", "Guerickes Orb", "Ye Olde King"}, form.ListBox1.Items.Cast(Of String))
-                Assert.Equal(0, form.ListBox1.SelectedIndex)
-                form.ListBox1.SelectedItem = "Oleg"
-                form.Button3.PerformClick()
-                Assert.Equal(Checkpoint("Oleg"), File.ReadAllText(SlotSave(1)))
-                form.ListBox1.SelectedIndex = 3
-                form.CheckBox1.Checked = False
-                Assert.Equal(everyCheckpoint, form.ListBox1.Items.Cast(Of String))
-                Assert.Equal(0, form.ListBox1.SelectedIndex)
-            End Sub)
+        Directory.CreateDirectory(Path.Combine(Savefiles, "Old"))
+        Try
+            RunProgram(
+                Sub(form)
+                    Dim everyCheckpoint = form.ListBox1.Items.Cast(Of String).ToList()
+                    form.ListBox1.SelectedIndex = 3
+                    form.CheckBox1.Checked = True
+                    Assert.Equal({"Fernus", "Faradeus", "Oleg", "Guerickes Orb", "Ye Olde King"}, form.ListBox1.Items.Cast(Of String))
+                    Assert.Equal(0, form.ListBox1.SelectedIndex)
+                    form.ListBox1.SelectedItem = "Oleg"
+                    form.Button3.PerformClick()
+                    Assert.Equal(Checkpoint("Oleg"), File.ReadAllText(SlotSave(1)))
+                    form.ListBox1.SelectedIndex = 3
+                    form.CheckBox1.Checked = False
+                    Assert.Equal(everyCheckpoint, form.ListBox1.Items.Cast(Of String))
+                    Assert.Equal(0, form.ListBox1.SelectedIndex)
+                End Sub)
+        Finally
+            Directory.Delete(Path.Combine(Savefiles, "Old"))
+        End Try
     End Sub
 End Class

@@ -22,8 +22,8 @@ Namespace My
             Next
             For i = 0 To (Form1.ListBox1.Items.Count - 1)
                 ' Drops the first five characters of each folder name, so "01 - Start" shows as
-                ' "Start". A name shorter than five characters throws here.
-                Form1.ListBox1.Items(i) = Form1.ListBox1.Items(i).substring(5)
+                ' "Start". A name of five characters or fewer shows as an empty entry.
+                Form1.ListBox1.Items(i) = Mid(Form1.ListBox1.Items(i), 6)
             Next
             ' Setting SelectedIndex to 0 on an empty list would throw.
             If Form1.ListBox1.Items.Count > 0 Then
