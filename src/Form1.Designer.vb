@@ -178,7 +178,7 @@ Partial Class Form1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.MenuBar
-        Me.BackgroundImage = My.Resources.Resources.sdssdad1
+        Me.BackgroundImage = My.Resources.Resources.Background
         Me.ClientSize = New System.Drawing.Size(484, 192)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.ListBox1)

@@ -17,9 +17,9 @@ Namespace My.Resources
             End Get
         End Property
         
-        Friend ReadOnly Property sdssdad1() As Global.System.Drawing.Bitmap
+        Friend ReadOnly Property Background() As Global.System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("sdssdad1"), Global.System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("Background"), Global.System.Drawing.Bitmap)
             End Get
         End Property
     End Module
