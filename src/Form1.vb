@@ -100,11 +100,11 @@ Public Class Form1
     Private Sub Button3_Click_1(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         Dim file As String
       
-        Dim liste1 As String
+        Dim selectedName As String
         Dim selected As String
         ' The display name is kept apart for the status text, because selected is overwritten with
         ' the source path below.
-        liste1 = ListBox1.SelectedItem
+        selectedName = ListBox1.SelectedItem
         selected = ListBox1.SelectedItem
 
         ' An empty list selection gives Nothing, and in VB Nothing compares equal to "", so it is
@@ -193,10 +193,10 @@ Public Class Form1
         If My.Computer.FileSystem.FileExists(file) = True Then
             My.Computer.FileSystem.DeleteFile(file)
             My.Computer.FileSystem.CopyFile(selected, file)
-            Label.Text = liste1 + " File created"
+            Label.Text = selectedName + " File created"
         Else
             My.Computer.FileSystem.CopyFile(selected, file)
-            Label.Text = liste1 + " File created"
+            Label.Text = selectedName + " File created"
         End If
     End Sub
 
@@ -220,12 +220,12 @@ Public Class Form1
             ListBox1.Items.Clear()
             ' GetDirectories lists only folders. The bundled NG+ file at the root of Savefiles is
             ' therefore never offered here.
-            For Each foo As String In System.IO.Directory.GetDirectories(Application.StartupPath + "\Savefiles")
+            For Each folder As String In System.IO.Directory.GetDirectories(Application.StartupPath + "\Savefiles")
                 ' Only the last path segment is kept, so the four characters cut here never reach
                 ' the list. For example, "...\Savefiles\03 - Trials" yields "03 - Trials".
-                foo = foo.Remove(0, 4)
+                folder = folder.Remove(0, 4)
 
-                ListBox1.Items.Add(System.IO.Path.GetFileName(foo))
+                ListBox1.Items.Add(System.IO.Path.GetFileName(folder))
             Next
 
             For i = 0 To ListBox1.Items.Count - 1
