@@ -14,7 +14,6 @@ Namespace My
             Dim i As Integer
             Dim folder As String
 
-            Dim progressfile As String = System.Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\AppData\LocalLow\Rain\Teslagrad\1\SavedGame.asset"
             Dim Directories() As String = IO.Directory.GetDirectories(My.Application.Info.DirectoryPath + "\Savefiles")
             For Each folder In Directories
                 folder = folder.Remove(0, 4)
